@@ -29,10 +29,10 @@ Module Module1
         Dim dblSecondi As Double
         dblSecondi = secs
 
-        ore = dblSecondi \ 3600
+        ore = Int(dblSecondi / 3600)
         dblSecondi = dblSecondi - (ore * 3600)
 
-        minuti = dblSecondi \ 60
+        minuti = Int(dblSecondi / 60)
         dblSecondi = Math.Abs(dblSecondi - (minuti * 60))
         secstocrono = Format$(ore, "00") & ":" & Format$(minuti, "00") & ":" & Format$(dblSecondi, "00.000")
 
