@@ -16,7 +16,7 @@ Module Module1
         ' 2007 adds 7 * 31536000.
         anni = CLng(Right(CStr(valore.Year), 2)) * 31536000
 
-        convertdatetosecs = anni + giorni + ore + minuti + secondi + ((millesimi / 1000))
+        convertdatetosecs = anni + giorni + ore + minuti + secondi + millesimi / 1000
 
     End Function
 
